@@ -69,10 +69,10 @@ Namespace Synthesis
             If found Is Nothing Then
                 Throw New ArgumentException("Cannot set voice. No matching voice is installed or the voice was disabled.", "name")
             End If
+            ' Raised at once: a queued one would undo a later change of voice.
             If found.VoiceInfo IsNot _voice Then
                 _voice = found.VoiceInfo
-                Dim e As New VoiceChangeEventArgs(_voice)
-                Raise(Sub() RaiseEvent VoiceChange(Me, e))
+                RaiseEvent VoiceChange(Me, New VoiceChangeEventArgs(_voice))
             End If
         End Sub
 
@@ -163,17 +163,20 @@ Namespace Synthesis
             End If
         End Sub
 
-        ' The new state shows when its event is raised, so it keeps step with the other events.
+        ' Speaking and Paused show at once; Ready only when its event is raised, after the events
+        ' of the prompt, and while no other prompt runs.
         Private Sub SetState(state As SynthesizerState)
+            If state <> SynthesizerState.Ready Then _state = state
             Raise(Sub()
-                      _state = state
+                      If Not _running Then _state = state
                       RaiseEvent StateChanged(Me, New StateChangedEventArgs())
                   End Sub)
         End Sub
 
         Private Sub Signal(name As String)
             If _espeak IsNot Nothing AndAlso Not _espeak.HasExited Then
-                Process.Start("kill", "-" & name & " " & _espeak.Id).WaitForExit()
+                ' espeak-ng may have ended since, and kill then says so: that is kept out of sight.
+                Process.Start(New ProcessStartInfo("kill", "-" & name & " " & _espeak.Id) With {.UseShellExecute = False, .RedirectStandardError = True}).WaitForExit()
             End If
         End Sub
 
