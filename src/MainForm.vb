@@ -41,6 +41,7 @@ Friend Class MainForm
             _Synth.Dispose()
 
             My.Settings.Rate = TrackBarRate.Value
+            My.Settings.Volume = TrackBarVolume.Value
             My.Settings.AutoDetectSSML = CheckBoxAutoDetectSsml.Checked
             My.Settings.SpeakSynchronously = CheckBoxSpeakSynchronously.Checked
             My.Settings.TextIsSSML = CheckBoxTextIsSSML.Checked
@@ -113,9 +114,8 @@ Friend Class MainForm
 
             TrackBarRate.Value = My.Settings.Rate
             ' TrackBar.Value throws if the stored number is outside Minimum..Maximum (volume
-            ' 0..100, rate -10..10). The Catch then skips every setting below. Setting Value in
-            ' code raises no Scroll event, so the synthesizer keeps its own rate and volume until
-            ' the user moves a slider.
+            ' 0..100, rate -10..10). The Catch then skips every setting below. Setting Value raises
+            ' ValueChanged, which hands the value on to the synthesizer.
             TrackBarVolume.Value = My.Settings.Volume
             ' Each assignment raises that check box's CheckedChanged handler, and those handlers
             ' change other boxes. The order of these lines therefore decides the final state.
@@ -433,7 +433,7 @@ Friend Class MainForm
     End Sub
 
     Private Sub TrackBarRate_Scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) _
-        Handles TrackBarRate.Scroll
+        Handles TrackBarRate.ValueChanged
 
         Try
             ' The track bar range is -10 to 10, matching the range SpeechSynthesizer.Rate accepts.
@@ -443,7 +443,7 @@ Friend Class MainForm
         End Try
     End Sub
     Private Sub TrackBarVolume_Scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) _
-        Handles TrackBarVolume.Scroll
+        Handles TrackBarVolume.ValueChanged
         Try
             ' The track bar range is 0 to 100, matching SpeechSynthesizer.Volume.
             _Synth.Volume = TrackBarVolume.Value
@@ -454,7 +454,6 @@ Friend Class MainForm
 
     Private Sub CheckBoxVisemeEnabled_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles CheckBoxVisemeEnabled.CheckedChanged
-        CheckBoxVisemeEnabled.Checked = True
         If CheckBoxVisemeEnabled.Checked = True Then
             Call ShowViseme()
             CheckBoxSpeakSynchronously.Checked = False
