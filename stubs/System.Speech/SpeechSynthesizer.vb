@@ -151,7 +151,7 @@ Namespace Synthesis
         Private Sub Enqueue(text As String, ssml As Boolean)
             SyncLock _lock
                 Dim generation As Integer = _generation
-                _queue = _queue.ContinueWith(Sub(t) Run(text, ssml, generation))
+                _queue = _queue.ContinueWith(Sub(t) Run(text, ssml, generation), TaskScheduler.Default)
             End SyncLock
         End Sub
 
