@@ -1,6 +1,8 @@
 Imports System.Reflection
 Imports System.Speech.Synthesis
 Imports System.Threading
+Imports System.ComponentModel
+Imports System.Configuration
 
 ' Starts MainForm the way the program does and drives it as a user would.
 Friend Module Driver
@@ -18,12 +20,21 @@ Friend Module Driver
     ' their defaults first unless keepSettings is set.
     Function StartMainForm(Optional keepSettings As Boolean = False) As QuasaZo.MainForm
         SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
-        If Not keepSettings Then QuasaZo.My.MySettings.Default.Reset()
+        If Not keepSettings Then ResetSettings()
         Dim form As QuasaZo.MainForm = New StartingApplication().CreateMainForm()
         form.Show()
         Application.DoEvents()
         Return form
     End Function
+
+    ' Mono's ApplicationSettingsBase.Reset keeps the saved values, so each is set back by hand.
+    Sub ResetSettings()
+        Dim settings As QuasaZo.My.MySettings = QuasaZo.My.MySettings.Default
+        For Each p As SettingsProperty In settings.Properties
+            settings(p.Name) = TypeDescriptor.GetConverter(p.PropertyType).ConvertFromInvariantString(CStr(p.DefaultValue))
+        Next
+        settings.Save()
+    End Sub
 
     Function Synth(form As QuasaZo.MainForm) As SpeechSynthesizer
         Return CType(GetType(QuasaZo.MainForm).GetProperty("_Synth", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), SpeechSynthesizer)
@@ -37,6 +48,11 @@ Friend Module Driver
             Application.DoEvents()
             Thread.Sleep(10)
         Loop
+    End Sub
+
+    ' What the control does when the user clicks it or moves the mouse over it.
+    Sub Raise(control As Control, onEvent As String, e As EventArgs)
+        GetType(Control).GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {e})
     End Sub
 
     Sub Pump(seconds As Double)

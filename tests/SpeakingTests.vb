@@ -120,7 +120,7 @@ Public Class SpeakingTests
 
     <Fact>
     Sub RateAndVolumeRestoredAtLoadReachTheSynthesizer()
-        QuasaZo.My.MySettings.Default.Reset()
+        ResetSettings()
         QuasaZo.My.MySettings.Default.Rate = 5
         QuasaZo.My.MySettings.Default.Volume = 40
         QuasaZo.My.MySettings.Default.Save()
