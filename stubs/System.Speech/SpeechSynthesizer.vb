@@ -168,7 +168,7 @@ Namespace Synthesis
         Private Sub SetState(state As SynthesizerState)
             If state <> SynthesizerState.Ready Then _state = state
             Raise(Sub()
-                      If Not _running Then _state = state
+                      If state = SynthesizerState.Ready AndAlso Not _running Then _state = state
                       RaiseEvent StateChanged(Me, New StateChangedEventArgs())
                   End Sub)
         End Sub
