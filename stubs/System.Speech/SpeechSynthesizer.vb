@@ -188,6 +188,8 @@ Namespace Synthesis
         Private Sub Run(text As String, ssml As Boolean, generation As Integer)
             Dim wave As FileStream
             Dim wavePath As String = Nothing
+            Dim espeak As Process = Nothing
+            Dim wordsPerMinute As Integer = Speed()
             Dim delay As Integer = 0
             SyncLock _lock
                 If generation <> _generation Then Return
@@ -196,17 +198,17 @@ Namespace Synthesis
                 SetState(SynthesizerState.Speaking)
                 wave = _wave
                 If _output = Output.Wave Then wavePath = Path.GetTempFileName()
-                If _output = Output.Device Then delay = 60000 \ Speed()
+                If _output = Output.Device Then delay = 60000 \ wordsPerMinute
                 If _output <> Output.Null Then
-                    Dim args As String = String.Format("-v {0} -s {1} -a {2} --stdin", _voice.File, Speed(), Volume) &
+                    Dim args As String = String.Format("-v {0} -s {1} -a {2} --stdin", _voice.File, wordsPerMinute, Volume) &
                         If(ssml, " -m", "") & If(wavePath Is Nothing, "", " -w """ & wavePath & """")
                     ' With no sound card espeak-ng only prints ALSA errors, which are kept out of sight.
                     _espeak = Process.Start(New ProcessStartInfo("espeak-ng", args) With {
                         .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardError = True})
                     _espeak.BeginErrorReadLine()
+                    espeak = _espeak
                 End If
             End SyncLock
-            Dim espeak As Process = _espeak
             If espeak IsNot Nothing Then
                 Try
                     espeak.StandardInput.Write(text)
