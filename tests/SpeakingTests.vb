@@ -4,7 +4,14 @@ Imports Xunit
 
 Public Class SpeakingTests
 
-    Private Const LongText As String = "one two three four five six seven eight nine ten eleven twelve thirteen fourteen fifteen sixteen seventeen eighteen nineteen twenty"
+    ' A started form speaking twenty words asynchronously, its first word reached.
+    Private Shared Function StartSpeakingLongText() As QuasaZo.MainForm
+        Dim form As QuasaZo.MainForm = StartMainForm()
+        form.TextBoxMain.Text = "one two three four five six seven eight nine ten eleven twelve thirteen fourteen fifteen sixteen seventeen eighteen nineteen twenty"
+        form.ButtonSpeak.PerformClick()
+        Pump(Function() form.TextBoxMain.SelectionLength > 0)
+        Return form
+    End Function
 
     <Fact>
     Sub SpeakHighlightsEachWordAndResetsAtTheEnd()
@@ -31,10 +38,7 @@ Public Class SpeakingTests
 
     <Fact>
     Sub PauseHoldsTheSpeechAndSpeakResumesIt()
-        Dim form As QuasaZo.MainForm = StartMainForm()
-        form.TextBoxMain.Text = LongText
-        form.ButtonSpeak.PerformClick()
-        Pump(Function() form.TextBoxMain.SelectionLength > 0)
+        Dim form As QuasaZo.MainForm = StartSpeakingLongText()
 
         form.ButtonPause.PerformClick()
         Pump(Function() Synth(form).State = SynthesizerState.Paused)
@@ -53,10 +57,7 @@ Public Class SpeakingTests
 
     <Fact>
     Sub StopEndsTheSpeech()
-        Dim form As QuasaZo.MainForm = StartMainForm()
-        form.TextBoxMain.Text = LongText
-        form.ButtonSpeak.PerformClick()
-        Pump(Function() form.TextBoxMain.SelectionLength > 0)
+        Dim form As QuasaZo.MainForm = StartSpeakingLongText()
 
         form.ButtonStop.PerformClick()
         Pump(Function() Synth(form).State = SynthesizerState.Ready, 2)
