@@ -80,7 +80,13 @@ Namespace Synthesis
             Run(textToSpeak, False, _generation)
         End Sub
 
+        ' Markup that is not well-formed is refused before anything is spoken.
         Public Sub SpeakSsml(textToSpeak As String)
+            Try
+                Xml.Linq.XDocument.Parse(textToSpeak)
+            Catch ex As Xml.XmlException
+                Throw New FormatException(ex.Message, ex)
+            End Try
             Run(textToSpeak, True, _generation)
         End Sub
 
