@@ -217,40 +217,43 @@ Friend Class MainForm
                     Me.Refresh()
                     Call Application.DoEvents()
 
-                    If CheckBoxTextIsSSML.Checked = True Then
-                        _Synth.SpeakSsml(TextBoxMain.Text)
-                    Else
-                        _Synth.Speak(TextBoxMain.Text)
-                    End If
+                    Try
+                        If CheckBoxTextIsSSML.Checked = True Then
+                            _Synth.SpeakSsml(TextBoxMain.Text)
+                        Else
+                            _Synth.Speak(TextBoxMain.Text)
+                        End If
 
-                    'Wait for Speak to be Completed
-                    Do Until _Synth.State = SynthesizerState.Ready
-                        ' Pumping messages here lets queued synthesizer events run before the
-                        ' saved button states are restored.
-                        Call Application.DoEvents()
-                    Loop
+                        'Wait for Speak to be Completed
+                        Do Until _Synth.State = SynthesizerState.Ready
+                            ' Pumping messages here lets queued synthesizer events run before the
+                            ' saved button states are restored.
+                            Call Application.DoEvents()
+                        Loop
 
-                    'Set Default Values Back
-                    ButtonPause.Enabled = PauseStatus
+                    Finally
+                        'Set Default Values Back
+                        ButtonPause.Enabled = PauseStatus
 
-                    ' Each button's image is set together with Enabled, because the disabled look
-                    ' comes from a separate resource.
-                    If PauseStatus Then
-                        ButtonPause.Image = My.Resources.Pause
-                    Else
-                        ButtonPause.Image = My.Resources.PauseDisabled
-                    End If
+                        ' Each button's image is set together with Enabled, because the disabled look
+                        ' comes from a separate resource.
+                        If PauseStatus Then
+                            ButtonPause.Image = My.Resources.Pause
+                        Else
+                            ButtonPause.Image = My.Resources.PauseDisabled
+                        End If
 
-                    ButtonReset.Enabled = ResetStatus
-                    ButtonSpeak.Enabled = SpeakStatus
-                    ButtonStop.Enabled = StopStatus
-                    If StopStatus Then
-                        ButtonStop.Image = My.Resources._Stop
-                    Else
-                        ButtonStop.Image = My.Resources.StopDisabled
-                    End If
-                    MenuMain.Enabled = MenuStatus
-                    CheckBoxSpeakSynchronously.Checked = CheckBoxSpeakSynchronouslyStatus
+                        ButtonReset.Enabled = ResetStatus
+                        ButtonSpeak.Enabled = SpeakStatus
+                        ButtonStop.Enabled = StopStatus
+                        If StopStatus Then
+                            ButtonStop.Image = My.Resources._Stop
+                        Else
+                            ButtonStop.Image = My.Resources.StopDisabled
+                        End If
+                        MenuMain.Enabled = MenuStatus
+                        CheckBoxSpeakSynchronously.Checked = CheckBoxSpeakSynchronouslyStatus
+                    End Try
 
                 Else
                     'Asynchronous Speak
@@ -335,10 +338,17 @@ Friend Class MainForm
         End If
 
         ' Encoding.Default is the system ANSI code page. A byte order mark in the file still
-        ' overrides it.
-        Dim sr As StreamReader = New StreamReader(DialogOpenFile.FileName, Encoding.Default)
-        TextBoxMain.Text = sr.ReadToEnd
-        sr.Close()
+        ' overrides it. A file that cannot be read is reported and the text is left as it was.
+        Dim sr As StreamReader = Nothing
+        Try
+            sr = New StreamReader(DialogOpenFile.FileName, Encoding.Default)
+            TextBoxMain.Text = sr.ReadToEnd
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        Finally
+            If sr IsNot Nothing Then sr.Close()
+        End Try
 
         If CheckBoxAutoDetectSsml.Checked = True Then
             If TextBoxMain.Text.Contains("<speak") Then
@@ -552,45 +562,48 @@ Friend Class MainForm
             'We Have to Stop Previous Speaking Events
             _Synth.SpeakAsyncCancelAll()
 
-            'Ready our SpeechSynth For Wave File Output
-            _Synth.SetOutputToWaveFile(EditFileName)
+            Try
+                'Ready our SpeechSynth For Wave File Output
+                _Synth.SetOutputToWaveFile(EditFileName)
 
-            If CheckBoxTextIsSSML.Checked = True Then
-                _Synth.SpeakSsml(TextBoxMain.Text)
-            Else
-                _Synth.Speak(TextBoxMain.Text)
-            End If
+                If CheckBoxTextIsSSML.Checked = True Then
+                    _Synth.SpeakSsml(TextBoxMain.Text)
+                Else
+                    _Synth.Speak(TextBoxMain.Text)
+                End If
 
-            'Make Sure Wave File is Written
-            Do Until _Synth.State = SynthesizerState.Ready
-                ' Speak has already returned, so the file is complete once the state reports
-                ' Ready.
-                Call Application.DoEvents()
-            Loop
+                'Make Sure Wave File is Written
+                Do Until _Synth.State = SynthesizerState.Ready
+                    ' Speak has already returned, so the file is complete once the state reports
+                    ' Ready.
+                    Call Application.DoEvents()
+                Loop
 
-            ' Moving the output away from the wave file closes it. The next Speak or Reset sets
-            ' the audio device again.
-            _Synth.SetOutputToNull()
+            Finally
+                ' Moving the output away from the wave file closes it. The next Speak or Reset sets
+                ' the audio device again.
+                _Synth.SetOutputToNull()
 
-            'Set Default Values Back
-            ButtonPause.Enabled = PauseStatus
+                'Set Default Values Back
+                ButtonPause.Enabled = PauseStatus
 
-            If PauseStatus Then
-                ButtonPause.Image = My.Resources.Pause
-            Else
-                ButtonPause.Image = My.Resources.PauseDisabled
-            End If
+                If PauseStatus Then
+                    ButtonPause.Image = My.Resources.Pause
+                Else
+                    ButtonPause.Image = My.Resources.PauseDisabled
+                End If
 
-            ButtonReset.Enabled = ResetStatus
-            ButtonSpeak.Enabled = SpeakStatus
-            ButtonStop.Enabled = StopStatus
-            If StopStatus Then
-                ButtonStop.Image = My.Resources._Stop
-            Else
-                ButtonStop.Image = My.Resources.StopDisabled
-            End If
-            MenuMain.Enabled = MenuStatus
-            CheckBoxSpeakSynchronously.Checked = CheckBoxSpeakSynchronouslyStatus
+                ButtonReset.Enabled = ResetStatus
+                ButtonSpeak.Enabled = SpeakStatus
+                ButtonStop.Enabled = StopStatus
+                If StopStatus Then
+                    ButtonStop.Image = My.Resources._Stop
+                Else
+                    ButtonStop.Image = My.Resources.StopDisabled
+                End If
+                MenuMain.Enabled = MenuStatus
+                CheckBoxSpeakSynchronously.Checked = CheckBoxSpeakSynchronouslyStatus
+            End Try
 
             MessageBox.Show("WAV file was successfully written." & vbCrLf & vbCrLf & EditFileName, _
                 My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -690,8 +703,9 @@ Friend Class MainForm
             Call Application.DoEvents()
 
             If format = "text" Then
-                ' Encoding.ASCII writes every character above 127 as "?".
-                stwPr = New StreamWriter(EditFileName, False, Encoding.ASCII)
+                ' Encoding.UTF8 keeps every character, and its byte order mark lets Open read the
+                ' file back whatever the system code page.
+                stwPr = New StreamWriter(EditFileName, False, Encoding.UTF8)
             Else
                 ' Encoding.UTF8 makes the StreamWriter write a byte order mark at the start of the
                 ' file.

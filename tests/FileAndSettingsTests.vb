@@ -20,20 +20,28 @@ Public Class FileAndSettingsTests
             answers.FileNames.Enqueue(Path.Combine(_folder, "talk.xml"))
             form.MenuOpenTextFile.PerformClick()
             Assert.Equal(_folder, form.DialogOpenFile.InitialDirectory)
+
+            ' A file another program holds: the error is shown and the text stays.
+            Using New FileStream(Path.Combine(_folder, "talk.xml"), FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+                answers.FileNames.Enqueue(Path.Combine(_folder, "talk.xml"))
+                form.MenuOpenTextFile.PerformClick()
+            End Using
+            Assert.Single(answers.Messages)
+            Assert.Equal("<speak>Hi</speak>", form.TextBoxMain.Text)
             form.Close()
         End Using
     End Sub
 
     <Fact>
-    Sub SaveAsTextWritesAscii()
+    Sub SaveAsTextKeepsAccentedAndNonLatinLetters()
         Using answers As New DialogAnswerer()
             Dim form As QuasaZo.MainForm = StartMainForm()
-            form.TextBoxMain.Text = "Café"
+            form.TextBoxMain.Text = "Café Ωμέγα"
             answers.FileNames.Enqueue(Path.Combine(_folder, "words.doc"))
 
             form.MenuSaveAsTextFile.PerformClick()
 
-            Assert.Equal(Text.Encoding.ASCII.GetBytes("Caf?"), File.ReadAllBytes(Path.Combine(_folder, "words.txt")))
+            Assert.Equal("Café Ωμέγα", File.ReadAllText(Path.Combine(_folder, "words.txt"), Text.Encoding.Default))
             form.Close()
         End Using
     End Sub

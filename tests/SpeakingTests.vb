@@ -72,21 +72,32 @@ Public Class SpeakingTests
 
     <Fact>
     Sub SpeakSynchronouslyDisablesTheControlsUntilDone()
-        Dim form As QuasaZo.MainForm = StartMainForm()
-        Dim stopWhileSpeaking As New List(Of Boolean)
-        AddHandler Synth(form).SpeakProgress, Sub(s, e) stopWhileSpeaking.Add(form.ButtonStop.Enabled OrElse form.ButtonPause.Enabled OrElse form.ButtonSpeak.Enabled)
-        form.TextBoxMain.Text = "one two three"
-        form.CheckBoxSpeakSynchronously.Checked = True
+        Using answers As New DialogAnswerer()
+            Dim form As QuasaZo.MainForm = StartMainForm()
+            Dim stopWhileSpeaking As New List(Of Boolean)
+            AddHandler Synth(form).SpeakProgress, Sub(s, e) stopWhileSpeaking.Add(form.ButtonStop.Enabled OrElse form.ButtonPause.Enabled OrElse form.ButtonSpeak.Enabled)
+            form.TextBoxMain.Text = "one two three"
+            form.CheckBoxSpeakSynchronously.Checked = True
 
-        form.ButtonSpeak.PerformClick()
+            form.ButtonSpeak.PerformClick()
 
-        Assert.Equal({False, False, False}, stopWhileSpeaking)
-        Assert.Equal(SynthesizerState.Ready, Synth(form).State)
-        Assert.True(form.ButtonSpeak.Enabled)
-        Assert.True(form.ButtonReset.Enabled)
-        Assert.True(form.MenuMain.Enabled)
-        Assert.True(form.CheckBoxSpeakSynchronously.Checked)
-        form.Close()
+            Assert.Equal({False, False, False}, stopWhileSpeaking)
+            Assert.Equal(SynthesizerState.Ready, Synth(form).State)
+            Assert.True(form.ButtonSpeak.Enabled)
+            Assert.True(form.ButtonReset.Enabled)
+            Assert.True(form.MenuMain.Enabled)
+            Assert.True(form.CheckBoxSpeakSynchronously.Checked)
+
+            ' Markup the synthesizer refuses: the error is shown and the controls come back.
+            form.TextBoxMain.Text = "<speak>unclosed"
+            form.CheckBoxTextIsSSML.Checked = True
+            form.ButtonSpeak.PerformClick()
+
+            Assert.Single(answers.Messages)
+            Assert.True(form.ButtonSpeak.Enabled)
+            Assert.True(form.ButtonReset.Enabled)
+            form.Close()
+        End Using
     End Sub
 
     <Fact>
@@ -198,6 +209,18 @@ Public Class SpeakingTests
             Assert.StartsWith("WAV file was successfully written.", Assert.Single(answers.Messages))
             Assert.False(form.CheckBoxSpeakSynchronously.Checked)
             Assert.True(form.ButtonSpeak.Enabled)
+
+            ' Markup the synthesizer refuses: no success, the controls come back and the file is let go.
+            form.TextBoxMain.Text = "<speak>unclosed"
+            form.CheckBoxTextIsSSML.Checked = True
+            answers.FileNames.Enqueue(Path.Combine(folder, "bad.wav"))
+            form.ButtonSaveWave.PerformClick()
+
+            Assert.DoesNotContain("successfully", answers.Messages(1))
+            Assert.False(form.CheckBoxSpeakSynchronously.Checked)
+            Assert.True(form.ButtonSpeak.Enabled)
+            Using New FileStream(Path.Combine(folder, "bad.wav"), FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+            End Using
             form.Close()
         End Using
     End Sub
