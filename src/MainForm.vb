@@ -52,7 +52,7 @@ Friend Class MainForm
             MessageBox.Show(ex.Message)
         End Try
     End Sub
-    Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) _
+    Private Sub MainForm_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) _
         Handles MyBase.MouseDown
         drag = True
         ' The form has no border, so it is dragged by hand. The cursor's offset from the form's
@@ -62,7 +62,7 @@ Friend Class MainForm
         mousey = Windows.Forms.Cursor.Position.Y - Me.Top
     End Sub
 
-    Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) _
+    Private Sub MainForm_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) _
         Handles MyBase.MouseMove
         If drag Then
             Me.Top = Windows.Forms.Cursor.Position.Y - mousey
@@ -70,7 +70,7 @@ Friend Class MainForm
         End If
     End Sub
 
-    Private Sub Form1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) _
+    Private Sub MainForm_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) _
         Handles MyBase.MouseUp
         drag = False
     End Sub
@@ -442,7 +442,7 @@ Friend Class MainForm
         End Try
     End Sub
 
-    Private Sub TrackBarRate_Scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) _
+    Private Sub TrackBarRate_ValueChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) _
         Handles TrackBarRate.ValueChanged
 
         Try
@@ -452,7 +452,7 @@ Friend Class MainForm
             MessageBox.Show(ex.Message)
         End Try
     End Sub
-    Private Sub TrackBarVolume_Scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) _
+    Private Sub TrackBarVolume_ValueChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) _
         Handles TrackBarVolume.ValueChanged
         Try
             ' The track bar range is 0 to 100, matching SpeechSynthesizer.Volume.
