@@ -77,7 +77,6 @@ Friend Class MainForm
     Private Sub MainForm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) _
         Handles MyBase.Load
         Try
-            Dim InstalledVoices As ReadOnlyCollection(Of InstalledVoice)
             Dim SpeechVoice As InstalledVoice
             Dim I As Integer
             ' Reload discards unsaved in-memory changes, so the values come from the stored
@@ -92,9 +91,7 @@ Friend Class MainForm
             ' designer's FromArgb(236, 233, 216).
             VisemePicture.BackColor = ColorTranslator.FromWin32(RGB(236, 233, 216))
 
-            InstalledVoices = _Synth.GetInstalledVoices
-
-            For Each SpeechVoice In InstalledVoices
+            For Each SpeechVoice In _Synth.GetInstalledVoices
                 Me.ComboBoxVoice.Items.Add(SpeechVoice.VoiceInfo.Name)
             Next
 
@@ -322,9 +319,7 @@ Friend Class MainForm
         DialogOpenFile.Filter = "All Files (*.*)|*.*|Text, XML Files (*.txt;*.xml)|*.txt;*.xml"
         ' FilterIndex is 1-based, so 2 selects "Text, XML Files" rather than "All Files".
         DialogOpenFile.FilterIndex = 2
-        Dim Result As System.Windows.Forms.DialogResult = DialogOpenFile.ShowDialog
-
-        If Result = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If DialogOpenFile.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
 
         ' This Save writes only what My.Settings already holds. The folder itself is copied into
         ' LastOpenFolder only when the form closes.
@@ -521,9 +516,7 @@ Friend Class MainForm
                 DialogSaveFile.FileName = Path.GetFileNameWithoutExtension(DialogOpenFile.FileName) & ".wav"
             End If
 
-            Dim Result As System.Windows.Forms.DialogResult = DialogSaveFile.ShowDialog
-
-            If Result = Windows.Forms.DialogResult.Cancel Then Exit Sub
+            If DialogSaveFile.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
 
             ' As in the open dialog, the folder reaches the settings file only on closing.
             _LastOpenFolder = Path.GetDirectoryName(DialogSaveFile.FileName)
@@ -679,9 +672,7 @@ Friend Class MainForm
                 DialogSaveFile.InitialDirectory = _LastOpenFolder
             End If
 
-            Dim Result As System.Windows.Forms.DialogResult = DialogSaveFile.ShowDialog
-
-            If Result = Windows.Forms.DialogResult.Cancel Then Exit Sub
+            If DialogSaveFile.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
 
             _LastOpenFolder = Path.GetDirectoryName(DialogSaveFile.FileName)
             My.Settings.Save()
