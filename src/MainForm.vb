@@ -4,7 +4,6 @@ Imports System
 Imports System.IO
 Imports System.Text
 Imports System.Globalization
-Imports System.Collections.ObjectModel
 Imports System.Speech
 Imports System.Speech.Synthesis
 Imports System.Speech.AudioFormat
@@ -693,15 +692,9 @@ Friend Class MainForm
 
             Call Application.DoEvents()
 
-            If format = "text" Then
-                ' Encoding.UTF8 keeps every character, and its byte order mark lets Open read the
-                ' file back whatever the system code page.
-                stwPr = New StreamWriter(EditFileName, False, Encoding.UTF8)
-            Else
-                ' Encoding.UTF8 makes the StreamWriter write a byte order mark at the start of the
-                ' file.
-                stwPr = New StreamWriter(EditFileName, False, Encoding.UTF8)
-            End If
+            ' Encoding.UTF8 keeps every character, and makes the StreamWriter write a byte order
+            ' mark at the start of the file, so Open reads it back whatever the system code page.
+            stwPr = New StreamWriter(EditFileName, False, Encoding.UTF8)
 
             stwPr.Write(TextBoxMain.Text)
             stwPr.Flush()
