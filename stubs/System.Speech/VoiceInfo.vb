@@ -42,9 +42,9 @@ Namespace Synthesis
             Dim voices As New List(Of InstalledVoice)
             ' Columns: Pty, Language, Age/Gender, VoiceName, File, Other Languages.
             For Each line As String In Espeak("--voices").Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Skip(1)
-                Dim f As String() = line.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
-                Dim info As New VoiceInfo(f(3).Replace("_"c, " "c), f(1), f(2), f(4), product.Groups(1).Value, product.Groups(2).Value)
-                voices.Insert(If(f(4).EndsWith("/en"), 0, voices.Count), New InstalledVoice(info))
+                Dim columns As String() = line.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+                Dim info As New VoiceInfo(columns(3).Replace("_"c, " "c), columns(1), columns(2), columns(4), product.Groups(1).Value, product.Groups(2).Value)
+                voices.Insert(If(columns(4).EndsWith("/en"), 0, voices.Count), New InstalledVoice(info))
             Next
             Return voices.AsReadOnly()
         End Function
