@@ -895,7 +895,7 @@ Friend Class MainForm
         End If
     End Sub
 
-    Private Sub _Synth_StartSpeak(ByVal sender As Object, ByVal e As SpeakStartedEventArgs) _
+    Private Sub _Synth_SpeakStarted(ByVal sender As Object, ByVal e As SpeakStartedEventArgs) _
         Handles _Synth.SpeakStarted
         If CheckBoxSpeakSynchronously.Checked = False Then
             ' Maximum is the text length in characters, so the position plus count of the current
